@@ -138,6 +138,7 @@ Partial Public Class Form1
     Dim scantime As Integer                           ' scan time to collect available com ports
     Dim Sync_Action As Integer
     Dim DeviceSearchEnable As Integer
+    Dim a As Integer                                  ' clicks on the status strip
     ''' <summary>
     ''' Date fields hold Date.MinValue until they are assigned, so a difference taken before both
     ''' ends are set spans from that default.
