@@ -1,0 +1,18 @@
+Imports ObvaVex
+
+''' <summary>The program starts, and its own code talks to the device stand-in.</summary>
+Class StartTests
+    Public Shared Sub MainWindowListsThePorts()
+        Dim root As TreeNode = Window().TreeView_ComPort.Nodes(0)
+        Same("PC", root.Text, "root node")
+        Check(root.Nodes.Cast(Of TreeNode)().Any(Function(n) n.Text = Device.Port), "the stand-in's port is listed")
+        Check(Window().TextBox_devicelist.Text.Contains("Supprt Modules"), "the device list is shown")
+    End Sub
+
+    Public Shared Sub SendCommandAndRecvReadsWhatTheDeviceHolds()
+        SelectPort()
+        Window().SendCommandAndRecv(1, 21, 0, 8)
+        Same("FF01151008810", String.Concat(Window().ReplyMsg.Take(7).Select(Function(b) b.ToString("X2"))).Substring(0, 13), "model reply")
+        Same("CM48I8-1040", Window().Get_DeviceName(), "model name")
+    End Sub
+End Class
