@@ -245,6 +245,10 @@ Partial Public Class Form1
 
     Private Sub ComboBox_baudrate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_baudrate.SelectedIndexChanged
         ToolStripStatusLabel6.Text = ComPortNo & " " & ComboBox_baudrate.Text & ",N , 8, 1"
+        If ComPortOpenEn = 1 Then
+            CloseSerialPort()
+            OpenSerialPort(ComPortNo, ComboBox_baudrate.Text)
+        End If
 
     End Sub
 
