@@ -21,7 +21,7 @@ Class Dialogs
             Seen.Add(text)
             Dim wanted As DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
             Dim buttons = f.Controls.OfType(Of Button)().ToList()
-            Dim b = If(buttons.FirstOrDefault(Function(x) x.DialogResult = wanted), buttons.First())
+            Dim b = If(buttons.FirstOrDefault(Function(x) x.DialogResult = wanted OrElse x.Text.Replace("&", "") = wanted.ToString()), buttons.First())
             b.PerformClick()
         Next
     End Sub
@@ -121,4 +121,17 @@ Module Program
         Dim node As TreeNode = PortNode().Nodes.Cast(Of TreeNode)().First(Function(n) n.Text.EndsWith("(0x" & id.ToString("X2") & ")"))
         Window().TreeView_ComPort.SelectedNode = node
     End Sub
+    ''' <summary>Clicks the status strip until the tool-settings button shows, then opens the tool
+    ''' settings (debug window, factory-code upload, duty and Pelco-D switches).</summary>
+    Sub OpenToolSettings()
+        If Field(Window(), "FactoryCodeWriteEn") = 1 Then Exit Sub
+        For i As Integer = 1 To 11
+            Invoke(Window().StatusStrip1, "OnItemClicked", New ToolStripItemClickedEventArgs(Window().ToolStripStatusLabel6))
+        Next
+        Window().Button_ToolSetting.PerformClick()
+    End Sub
+
+    Function HexOf(ByVal bytes As IEnumerable(Of Byte)) As String
+        Return String.Concat(bytes.Select(Function(b) b.ToString("X2")))
+    End Function
 End Module

@@ -10,9 +10,9 @@ Module Runner
         Dim passed As Integer = 0, failed As Integer = 0
         Dialogs.Start()
         Device.Start()
-        For Each t As Type In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) x.Name)
+        For Each t As Type In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) If(x.Name = "StartTests", "", x.Name))
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly).OrderBy(Function(x) x.MetadataToken)
-                If args.Length > 0 AndAlso Not m.Name.Contains(args(0)) Then Continue For
+                If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
                 Dialogs.Seen.Clear()
                 Try
                     m.Invoke(Nothing, Nothing)

@@ -12,7 +12,7 @@ Class StartTests
     Public Shared Sub SendCommandAndRecvReadsWhatTheDeviceHolds()
         SelectPort()
         Window().SendCommandAndRecv(1, 21, 0, 8)
-        Same("FF01151008810", String.Concat(Window().ReplyMsg.Take(7).Select(Function(b) b.ToString("X2"))).Substring(0, 13), "model reply")
+        Same("FF011510088100AF", HexOf(Window().ReplyMsg.Take(8)), "model reply")
         Same("CM48I8-1040", Window().Get_DeviceName(), "model name")
     End Sub
 End Class
