@@ -323,9 +323,9 @@ Partial Public Class Form1
         Thread.Sleep(400)
 
 
-        ' This loop ends only when byte 67 ('C', the XModem request to start) arrives. Each pass
-        ' waits up to 500 ms, then drops the rest of the buffer so the next read sees a fresh
-        ' byte.
+        ' This loop ends when byte 67 ('C', the XModem request to start) arrives, or after 11
+        ' passes without it. Each pass waits up to 500 ms, then drops the rest of the buffer so the
+        ' next read sees a fresh byte.
         Do
 
             SerialPort1.ReadTimeout = 500
@@ -341,7 +341,8 @@ Partial Public Class Form1
 
 
             Form_Upgrade.ToolStripStatusLabel_Status.Text &= "->"
-        Loop Until tempReact(0) = 67
+            t += 1
+        Loop Until tempReact(0) = 67 Or t > 10
 
         Form_Upgrade.TextBox_log.Text &= "got c=" & tempReact(0).ToString("X1") & vbCrLf
 

@@ -43,7 +43,8 @@ Class Device
     ''' <summary>Starts a fresh stand-in with its defaults, at this ID and baud rate.</summary>
     Shared Sub Start(Optional ByVal id As Integer = 1, Optional ByVal baud As Integer = 38400)
         StopAll()
-        Running = Process.Start(New ProcessStartInfo("bash", Path.Combine(Root(), "stubs", "start-device.sh") & " " & id & " " & baud & " " & Port) With {.UseShellExecute = False})
+        Dim stubs As String = Path.Combine(Root(), "stubs")
+        Running = Process.Start(New ProcessStartInfo("bash", "-c ""exec '" & stubs & "/start-device.sh' " & id & " " & baud & " " & Port & " >'" & stubs & "/out/device.log' 2>&1""") With {.UseShellExecute = False})
         Dim until As Date = Date.Now.AddSeconds(60)
         Do Until File.Exists(Port) OrElse Date.Now > until
             Threading.Thread.Sleep(100)

@@ -269,7 +269,14 @@ Module Illuminator
             Case &H25 : ZoomSpeed = d2
             Case &HF : BootCount += 1 : PelcoReply(0, &HF, 0, 0)
             Case &H29 : RestoreDefaults()
+            Case &H80 : AmbientThreshold = Math.Max(0, AmbientThreshold - 10)
             Case &H40, &H20, &H0
+                ' The standard commands the debug window sends: 2 and 4 step the brightness, 1
+                ' the threshold; with no bit set the frame stops the lens.
+                If c1 = 2 Then Brightness = Math.Min(100, Brightness + 10)
+                If c1 = 4 Then Brightness = Math.Max(20, Brightness - 10)
+                If c1 = 1 Then AmbientThreshold = Math.Min(100, AmbientThreshold + 10)
+                If c1 <> 0 Then Exit Sub
                 LensPosition()
                 ZoomDirection = If(c2 = &H20, 1, If(c2 = &H40, -1, 0))
                 ZoomStart = Date.Now
