@@ -45,17 +45,12 @@ Class MainWindowTests
 End Class
 
 Class MainWindow2Tests
-    Public Shared Sub SyncStatusOverPelcoD()
+    Public Shared Sub PelcoDSyncShowsWhatTheDeviceHolds()
         SelectDevice()
         Dim w As Form1 = Window()
         OpenToolSettings()
         w.NumericUpDown_On_H.Value = 0 : w.NumericUpDown_OFF_H.Value = 0 : w.TextBox_AmbientLight.Text = "" : w.TextBox_ClockDate.Text = ""
-        w.CheckBox_PelcoD_EN.Checked = True
-        Try
-            w.Button_sync_status.PerformClick()
-        Finally
-            w.CheckBox_PelcoD_EN.Checked = False
-        End Try
+        SyncStatusOverPelcoD()
         Same(Date.Now.ToString("yyyy/MM/dd"), w.TextBox_ClockDate.Text, "clock date")
         Same("42", w.TextBox_AmbientLight.Text, "ambient light")
         Same("18/6", w.NumericUpDown_On_H.Value & "/" & w.NumericUpDown_OFF_H.Value, "LED timer hours")
@@ -146,12 +141,7 @@ Class MainWindow3Tests
         Finally
             w.CheckBox_applybyClick.Checked = False
         End Try
-        w.CheckBox_PelcoD_EN.Checked = True
-        Try
-            w.Button_sync_status.PerformClick()
-        Finally
-            w.CheckBox_PelcoD_EN.Checked = False
-        End Try
+        SyncStatusOverPelcoD()
         Same("ON/50/7/12/33/66/80", String.Join("/", w.ComboBox_LED_direct.Text, w.NumericUpDown_TriggerLvl.Value, w.NumericUpDown_Hysteresis.Value, w.NumericUpDown_Oversample.Value, w.NumericUpDown_thresh1.Value, w.NumericUpDown_thresh2.Value, w.TrackBar_LightLvl.Value), "levels")
         Same("1/1/2/0/2/2/2", String.Join("/", w.ComboBox_DI_Active.SelectedIndex, w.ComboBox_DO_active.SelectedIndex, w.ComboBox_FadeInOut.SelectedIndex, w.ComboBox_LED_indicator.SelectedIndex, w.ComboBox_LED_CTRL_MODE.SelectedIndex, w.ComboBox_DO_Mode.SelectedIndex, w.ComboBox_speed.SelectedIndex), "modes")
         Device.Start()
