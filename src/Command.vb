@@ -5,9 +5,9 @@
 Public Enum Command
     ' Reads the firmware version into reply bytes 3 and 4, as command 22 does.
     Pelco_D_QueryLastPanFrameSent = &H16
-    ' Read of the LED status that &amp;H27 writes.
+    ' Read of the LED status that &H27 writes.
     Get_Defogging_Mode = &H26
-    ' Reads of the LED on and off timers that &amp;H2B and &amp;H2D write.
+    ' Reads of the LED on and off timers that &H2B and &H2D write.
     Get_TimerLEDon = &H2A
     Get_TimerLEDoff = &H2C
 End Enum
