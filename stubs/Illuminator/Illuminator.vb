@@ -118,7 +118,7 @@ Module Illuminator
             If Incoming.Count < 7 Then Exit Sub
             Dim f() As Byte = Incoming.ToArray()
             Dim length As Integer
-            If f.Length >= 8 AndAlso f(7) = Sum(f, 1, 6) AndAlso Not (f(6) = Sum(f, 1, 5) AndAlso (f.Length = 7 OrElse f(7) = &HFF)) Then
+            If f.Length >= 8 AndAlso f(7) = Sum(f, 1, 6) AndAlso Not (f(6) = Sum(f, 1, 5) AndAlso f(7) = &HFF) Then
                 length = 8
             ElseIf f(6) = Sum(f, 1, 5) Then
                 length = 7
