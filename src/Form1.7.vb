@@ -208,7 +208,7 @@ Partial Public Class Form1
                     Exit Sub
                 End If
             Else
-                tmp_data = PelcoD_GetDiagLEDVoltage(1)
+                tmp_data = PelcoD_GetDiagLEDVoltage(2)
                 ReplyMsg(5) = tmp_data(2)
                 ReplyMsg(6) = tmp_data(3)
             End If
@@ -225,7 +225,7 @@ Partial Public Class Form1
                     Exit Sub
                 End If
             Else
-                tmp_data = PelcoD_GetDiagLEDVoltage(1)
+                tmp_data = PelcoD_GetDiagLEDVoltage(3)
                 ReplyMsg(5) = tmp_data(2)
                 ReplyMsg(6) = tmp_data(3)
             End If

@@ -135,11 +135,11 @@ Module Program
     Function HexOf(ByVal bytes As IEnumerable(Of Byte)) As String
         Return String.Concat(bytes.Select(Function(b) b.ToString("X2")))
     End Function
-    ''' <summary>Syncs the status tab with the Pelco-D box checked.</summary>
-    Sub SyncStatusOverPelcoD()
+    ''' <summary>Clicks this sync button with the Pelco-D box checked.</summary>
+    Sub SyncOverPelcoD(ByVal sync As Button)
         Window().CheckBox_PelcoD_EN.Checked = True
         Try
-            Window().Button_sync_status.PerformClick()
+            sync.PerformClick()
         Finally
             Window().CheckBox_PelcoD_EN.Checked = False
         End Try

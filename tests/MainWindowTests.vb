@@ -50,7 +50,7 @@ Class MainWindow2Tests
         Dim w As Form1 = Window()
         OpenToolSettings()
         w.NumericUpDown_On_H.Value = 0 : w.NumericUpDown_OFF_H.Value = 0 : w.TextBox_AmbientLight.Text = "" : w.TextBox_ClockDate.Text = ""
-        SyncStatusOverPelcoD()
+        SyncOverPelcoD(w.Button_sync_status)
         Same(Date.Now.ToString("yyyy/MM/dd"), w.TextBox_ClockDate.Text, "clock date")
         Same("42", w.TextBox_AmbientLight.Text, "ambient light")
         Same("18/6", w.NumericUpDown_On_H.Value & "/" & w.NumericUpDown_OFF_H.Value, "LED timer hours")
@@ -81,6 +81,9 @@ Class MainWindow2Tests
         Same("12.5V/12V/11.5V/12.1V/3", String.Join("/", w.TextBox_DC_Max.Text, w.TextBox_DC_Avg.Text, w.TextBox_DC_Min.Text, w.TextBox_DC_Cur.Text, w.TextBox_DC_count.Text), "DC input")
         Same("3600/1800/7/00000100", String.Join("/", w.TextBox_System_PowerOnTime.Text, w.TextBox_LEDonTime.Text, w.TextBox_bootcount.Text, w.TextBox_error_code.Text), "counters")
         Same("IR1: 3200mV, over range count: 1|IR4: 3230mV, over range count: 4", w.TextBox_IR1.Text & "|" & w.TextBox_IR4.Text, "LED voltages")
+        OpenToolSettings()
+        SyncOverPelcoD(w.Button_sync_diagnostic)
+        Same("IR1: 3200mV|IR2: 3210mV|IR3: 3220mV|IR4: 3230mV", String.Join("|", {w.TextBox_IR1, w.TextBox_IR2, w.TextBox_IR3, w.TextBox_IR4}.Select(Function(t) t.Text.Split(","c)(0))), "LED voltages over Pelco-D")
         w.TabControl2.SelectedIndex = 0
     End Sub
 End Class
@@ -141,7 +144,7 @@ Class MainWindow3Tests
         Finally
             w.CheckBox_applybyClick.Checked = False
         End Try
-        SyncStatusOverPelcoD()
+        SyncOverPelcoD(w.Button_sync_status)
         Same("ON/50/7/12/33/66/80", String.Join("/", w.ComboBox_LED_direct.Text, w.NumericUpDown_TriggerLvl.Value, w.NumericUpDown_Hysteresis.Value, w.NumericUpDown_Oversample.Value, w.NumericUpDown_thresh1.Value, w.NumericUpDown_thresh2.Value, w.TrackBar_LightLvl.Value), "levels")
         Same("1/1/2/0/2/2/2", String.Join("/", w.ComboBox_DI_Active.SelectedIndex, w.ComboBox_DO_active.SelectedIndex, w.ComboBox_FadeInOut.SelectedIndex, w.ComboBox_LED_indicator.SelectedIndex, w.ComboBox_LED_CTRL_MODE.SelectedIndex, w.ComboBox_DO_Mode.SelectedIndex, w.ComboBox_speed.SelectedIndex), "modes")
         Device.Start()
