@@ -42,7 +42,7 @@ Class Device
 
     ''' <summary>Starts a fresh stand-in with its defaults, at this ID and baud rate.</summary>
     Shared Sub Start(Optional ByVal id As Integer = 1, Optional ByVal baud As Integer = 38400)
-        StopAll()
+        StopStarted()
         Dim stubs As String = Path.Combine(Root(), "stubs")
         Running = Process.Start(New ProcessStartInfo("bash", "-c ""exec '" & stubs & "/start-device.sh' " & id & " " & baud & " " & Port & " >'" & stubs & "/out/device.log' 2>&1""") With {.UseShellExecute = False})
         Dim until As Date = Date.Now.AddSeconds(60)
@@ -52,9 +52,13 @@ Class Device
         Threading.Thread.Sleep(1500)
     End Sub
 
-    Shared Sub StopAll()
-        Process.Start("pkill", "-f Illuminator.exe").WaitForExit()
-        Process.Start("pkill", "-f link=" & Port).WaitForExit()
+    ''' <summary>Stops the stand-in that Start started, and only that one: the id is socat's, whose
+    ''' SIGTERM ends the stand-in and removes the port link.</summary>
+    Shared Sub StopStarted()
+        If Running Is Nothing Then Exit Sub
+        If Not Running.HasExited Then Process.Start("kill", CStr(Running.Id)).WaitForExit()
+        Running.WaitForExit(10000)
+        Running = Nothing
         Dim until As Date = Date.Now.AddSeconds(10)
         Do While File.Exists(Port) AndAlso Date.Now < until
             Threading.Thread.Sleep(100)

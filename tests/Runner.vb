@@ -10,21 +10,24 @@ Module Runner
         Dim passed As Integer = 0, failed As Integer = 0
         Dialogs.Start()
         Device.Start()
-        For Each t As Type In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) If(x.Name = "StartTests", "", x.Name))
-            For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly).Where(Function(x) x.GetParameters().Length = 0).OrderBy(Function(x) x.MetadataToken)
-                If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
-                Dialogs.Seen.Clear()
-                Try
-                    m.Invoke(Nothing, Nothing)
-                    passed += 1
-                    Console.WriteLine("PASS " & t.Name & "." & m.Name)
-                Catch ex As TargetInvocationException
-                    failed += 1
-                    Console.WriteLine("FAIL " & t.Name & "." & m.Name & ": " & ex.InnerException.ToString())
-                End Try
+        Try
+            For Each t As Type In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) If(x.Name = "StartTests", "", x.Name))
+                For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly).Where(Function(x) x.GetParameters().Length = 0).OrderBy(Function(x) x.MetadataToken)
+                    If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
+                    Dialogs.Seen.Clear()
+                    Try
+                        m.Invoke(Nothing, Nothing)
+                        passed += 1
+                        Console.WriteLine("PASS " & t.Name & "." & m.Name)
+                    Catch ex As TargetInvocationException
+                        failed += 1
+                        Console.WriteLine("FAIL " & t.Name & "." & m.Name & ": " & ex.InnerException.ToString())
+                    End Try
+                Next
             Next
-        Next
-        Device.StopAll()
+        Finally
+            Device.StopStarted()
+        End Try
         Console.WriteLine(passed & " passed, " & failed & " failed")
         Return If(failed = 0, 0, 1)
     End Function
