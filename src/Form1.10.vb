@@ -331,9 +331,15 @@ Partial Public Class Form1
 
         data(1) = DeviceID
         data(2) = &HA0  'Duty command word
-        ' Text converts implicitly to Byte; empty, non-numeric or out-of-range text (outside 0 to
-        ' 255) throws here or further down, and any group already sent stays applied on the
-        ' device.
+        ' Text converts implicitly to Byte, so all six boxes are checked before any group is sent:
+        ' empty, non-numeric or out-of-range text (outside 0 to 255) sends nothing.
+        Dim duty As Byte
+        For Each box As TextBox In {TextBox_MaxDutyI8, TextBox_MinDutyI8, TextBox_MaxDutyI9, TextBox_MinDutyI9, TextBox_MaxDutyW5, TextBox_MinDutyW5}
+            If Not Byte.TryParse(box.Text, duty) Then
+                MsgBox("duty is out of range (0~255)")
+                Exit Sub
+            End If
+        Next
         data(4) = TextBox_MaxDutyI8.Text
         data(5) = TextBox_MinDutyI8.Text
         data(6) = checksumCal7b(data)

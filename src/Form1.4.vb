@@ -151,7 +151,6 @@ Partial Public Class Form1
             ' For testing only
             SendCommandAndRecv(DeviceID, Command.Pelco_D_QueryLastPanFrameSent, 0, 8)
 
-            Form_Debug.RichTextBox_TXRX.AppendText("didn't receive reply data" & vbNewLine)
             If CheckReplyDataCorrect(8) = 0 Then        ' No Unit
                 Form_Debug.RichTextBox_TXRX.AppendText("didn't receive reply data" & vbNewLine)
                 GroupBox_LS_mech.Enabled = 0
@@ -160,10 +159,10 @@ Partial Public Class Form1
                 Dim fw_str As String
 
                 ' Each reply byte becomes two hex digits, and the pair is then parsed as decimal,
-                ' e.g. bytes 01 and 42 give "0142" and then 142. This only parses when both bytes
-                ' hold the digits 0-9.
+                ' e.g. bytes 01 and 42 give "0142" and then 142. Val stops at a hex digit A to F,
+                ' so bytes 01 and 4A give 14.
                 fw_str = CStr(ReplyMsg(3).ToString("X2") & ReplyMsg(4).ToString("X2"))
-                deviceFwVer = Convert.ToInt32(fw_str.Substring(0, 4))
+                deviceFwVer = Val(fw_str.Substring(0, 4))
                 Debug.Print("Fw ver: " & CStr(deviceFwVer))
 
                 If deviceFwVer < FwVerForPELCO_D Then

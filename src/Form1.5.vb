@@ -127,6 +127,8 @@ Partial Public Class Form1
             MessageBox.Show(ex.ToString(), "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
+        If recv_length > 0 Then GetReplyMsg(recv_length)
+
         Threading.Thread.Sleep(10) '20111122
         CommTXRX_En = 0
 

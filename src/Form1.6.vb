@@ -20,9 +20,9 @@ Partial Public Class Form1
                 Else
                     TextBox_Fac_FwVer.Text = ReplyMsg(3).ToString("X2") & ReplyMsg(4).ToString("X2") & "/" & ReplyMsg(5).ToString("X2") & ReplyMsg(6).ToString("X2")
                     ' The firmware text is four hex digits read back as a decimal number. Bytes 01
-                    ' 40 give "0140", which becomes 140. A hex digit A to F in that text makes the
-                    ' conversion throw.
-                    ModeTemp = Convert.ToInt32(TextBox_Fac_FwVer.Text.Substring(0, 4))
+                    ' 40 give "0140", which becomes 140. Val stops at a hex digit A to F, so "014A"
+                    ' gives 14.
+                    ModeTemp = Val(TextBox_Fac_FwVer.Text.Substring(0, 4))
                     ' Below 135 the serial number is a 10-byte reply holding 6 bytes (12 hex
                     ' digits). From 135 on it is a 12-byte reply holding a nibble plus 6 bytes (13
                     ' hex digits). The upload handler splits the text 4+8 or 5+8 to match.
@@ -92,18 +92,6 @@ Partial Public Class Form1
 
                     TextBox_Fac_Date.Text = Format$(data, "0000") & "/" & Format$(ReplyMsg(5), "00") & "/" & Format$(ReplyMsg(6), "00")
 
-                    If ReplyMsg(4) > 24 Then
-                        ReplyMsg(4) = 24
-                    End If
-
-                    If ReplyMsg(5) > 60 Then
-                        ReplyMsg(5) = 60
-                    End If
-
-                    If ReplyMsg(6) > 60 Then
-                        ReplyMsg(6) = 60
-                    End If
-
                     'get production time
                     SendCommandAndRecv(DeviceID, 26, 0, 8)
                     If CheckReplyDataCorrect(8) = 0 Then
@@ -112,6 +100,18 @@ Partial Public Class Form1
                     Else
                         ' The time is in bytes 4 to 6. Byte 3 is ignored, and upload sends 0 in
                         ' that position.
+                        If ReplyMsg(4) > 24 Then
+                            ReplyMsg(4) = 24
+                        End If
+
+                        If ReplyMsg(5) > 60 Then
+                            ReplyMsg(5) = 60
+                        End If
+
+                        If ReplyMsg(6) > 60 Then
+                            ReplyMsg(6) = 60
+                        End If
+
                         TextBox_Fac_Time.Text = Format$(ReplyMsg(4), "00") & ":" & Format$(ReplyMsg(5), "00") & ":" & Format$(ReplyMsg(6), "00")
                     End If
                 End If
@@ -160,7 +160,7 @@ Partial Public Class Form1
 
         ' This depends on the firmware text filled in by a sync. It throws if the box holds fewer
         ' than four characters.
-        ModeTemp = Convert.ToInt32(TextBox_Fac_FwVer.Text.Substring(0, 4))
+        ModeTemp = Val(TextBox_Fac_FwVer.Text.Substring(0, 4))
 
         If ModeTemp < 135 Then
             SendCommandAndRecv(DeviceID, 155, "&H" & (Mid$(TextBox_Fac_SN.Text, 1, 4)), 0)
@@ -171,7 +171,8 @@ Partial Public Class Form1
         End If
         SendCommandAndRecv(DeviceID, 149, "&H" & (Mid$(TextBox_Fac_Model.Text, 1, 8)), 0)
 
-        SendCommandAndRecv(DeviceID, 151, "&H" & Hex(TextBox_Fac_MaxCurrent.Text) + "00" + Hex(TextBox_Fac_DefCurrent.Text), 0)
+        ' The default current takes two hex digits, so 10 goes out as 0A below the 00 byte.
+        SendCommandAndRecv(DeviceID, 151, "&H" & Hex(TextBox_Fac_MaxCurrent.Text) + "00" + Hex(TextBox_Fac_DefCurrent.Text).PadLeft(2, "0"c), 0)
 
         data1 = TextBox_Fac_Lens1_StartAngle.Text
         data2 = TextBox_Fac_Lens1Angle.Text

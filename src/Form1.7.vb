@@ -347,7 +347,7 @@ Partial Public Class Form1
         Form_Upgrade.TextBox_log.Text &= "got c=" & tempReact(0).ToString("X1") & vbCrLf
 
 
-        If t > 10 Then
+        If tempReact(0) <> 67 Then
             MsgBox("Can't enter download mode")
             Form_Upgrade.TextBox_log.Text &= "retry(" & t & ")" & vbCrLf
             Form_Upgrade.ToolStripStatusLabel_Status.Text &= "X"

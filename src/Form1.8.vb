@@ -90,6 +90,7 @@ Partial Public Class Form1
         Dim temp_adr As Integer
         regAdr = &H20
         Call SendCommandAndRecv(DeviceID, regAdr, 0, 8)
+        If CheckReplyDataCorrect(8) = 0 Then Exit Sub
 
         temp_adr = ReplyMsg(5)
         Config_LED_Status = (temp_adr >> 4) And 1
@@ -245,8 +246,8 @@ Partial Public Class Form1
 
         Form_RTC.Show()
 
-        posX = (Screen.PrimaryScreen.Bounds.Width - Form_Search.Size.Width) / 2
-        posY = (Screen.PrimaryScreen.Bounds.Height - Form_Search.Size.Height) / 2
+        posX = (Screen.PrimaryScreen.Bounds.Width - Form_RTC.Size.Width) / 2
+        posY = (Screen.PrimaryScreen.Bounds.Height - Form_RTC.Size.Height) / 2
 
         Form_RTC.Location = New Point(posX, posY)
     End Sub
@@ -561,8 +562,8 @@ Partial Public Class Form1
 
         Form_BaudScan.Show()
 
-        posX = (Screen.PrimaryScreen.Bounds.Width - Form_Search.Size.Width) / 2
-        posY = (Screen.PrimaryScreen.Bounds.Height - Form_Search.Size.Height) / 2
+        posX = (Screen.PrimaryScreen.Bounds.Width - Form_BaudScan.Size.Width) / 2
+        posY = (Screen.PrimaryScreen.Bounds.Height - Form_BaudScan.Size.Height) / 2
 
         Form_BaudScan.Location = New Point(posX, posY)
     End Sub

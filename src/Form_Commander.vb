@@ -206,8 +206,9 @@ Public Class Form_Commander
         ' All seven bytes are overwritten from the text, so these starting values are never sent.
         Dim dataout() As Byte = {&HFF, 0, &H8C, &H6D, 0, 0, 0}
         Dim a As Integer
-        ' Each pair of characters is one byte. If the text has fewer than 14 digits, Mid returns
-        ' an empty piece and CInt("&H") throws.
+        ' Each pair of characters is one byte. A text of fewer than 14 digits, such as the empty
+        ' box of a setting not yet chosen, sends nothing.
+        If Len(str) < 14 Then Return
         a = CInt("&H" & Mid(str, 1, 2))
         dataout(0) = a
         a = CInt("&H" & Mid(str, 3, 2))
@@ -265,11 +266,15 @@ Public Class Form_Commander
         Dim addr As Integer
         ' Text that is not a number leaves device_id and all commands unchanged.
         If Not Integer.TryParse(TextBox_IDaddr.Text, addr) Then Return
-        ' Writing 127 back to the box runs this handler again, and then the value passes.
+        ' Writing 127 or 1 back to the box runs this handler again, and then the value passes.
         If addr > 127 Then
             addr = 127
             MsgBox("device id is out of range (1~127) ")
             TextBox_IDaddr.Text = 127
+        ElseIf addr < 1 Then
+            addr = 1
+            MsgBox("device id is out of range (1~127) ")
+            TextBox_IDaddr.Text = 1
         End If
         ' Every command carries this value in byte 1, so all of them are rebuilt below.
         device_id = addr

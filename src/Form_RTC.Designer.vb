@@ -129,7 +129,7 @@ Partial Class Form_RTC
         'NumericUpDown_SS
         '
         Me.NumericUpDown_SS.Location = New System.Drawing.Point(166, 158)
-        Me.NumericUpDown_SS.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
+        Me.NumericUpDown_SS.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.NumericUpDown_SS.Name = "NumericUpDown_SS"
         Me.NumericUpDown_SS.Size = New System.Drawing.Size(36, 22)
         Me.NumericUpDown_SS.TabIndex = 9
@@ -138,7 +138,7 @@ Partial Class Form_RTC
         'NumericUpDown_MM
         '
         Me.NumericUpDown_MM.Location = New System.Drawing.Point(121, 158)
-        Me.NumericUpDown_MM.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
+        Me.NumericUpDown_MM.Maximum = New Decimal(New Integer() {59, 0, 0, 0})
         Me.NumericUpDown_MM.Name = "NumericUpDown_MM"
         Me.NumericUpDown_MM.Size = New System.Drawing.Size(36, 22)
         Me.NumericUpDown_MM.TabIndex = 10

@@ -3,9 +3,9 @@ Public Class Form_Search
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_StartAddr.TextChanged
         ' Non-numeric or empty text is ignored, so StartScanAddress keeps its last value.
         If Not IsNumeric(TextBox_StartAddr.Text) Then Exit Sub
-        ' The string is compared numerically here. Above 127 only the error is shown, and the
-        ' stored address is left unchanged.
-        If TextBox_StartAddr.Text.ToString > 127 Then
+        ' The string is compared numerically here. Above 127 or below 0 only the error is shown,
+        ' and the stored address is left unchanged.
+        If TextBox_StartAddr.Text.ToString > 127 Or TextBox_StartAddr.Text < 0 Then
             Dim title As String = "Error"
             Dim message As String = "Please input a decimal number between 0 and 127!"
             Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
@@ -32,7 +32,11 @@ Public Class Form_Search
         
     Private Sub Form_Search_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         DataGridView_defaultID.Font = New Font("Calibri", 8, FontStyle.Regular)
-        ' Keep this row order and the five-row blocks in step with the click mapping below.
+        ' Keep this row order and the five-row blocks in step with the click mapping below. A
+        ' header click would sort the rows out of that order, so no column sorts.
+        For Each column As DataGridViewColumn In DataGridView_defaultID.Columns
+            column.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
         DataGridView_defaultID.Rows.Add("IR 850", "LMXXI8-1040", "1", " ", "IR 850", "LAXXI8-1040", "31")
         DataGridView_defaultID.Rows.Add("", "LMXXI8-2040", "2", " ", "Motorized", "LAXXI8-2040", "32")
         DataGridView_defaultID.Rows.Add("", "LMXXI8-4080", "3", " ", "", "LAXXI8-4080", "33")
@@ -54,13 +58,16 @@ Public Class Form_Search
     End Sub
 
     Private Sub DataGridView_defaultID_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView_defaultID.CellMouseClick
-        Dim Clicked_Column As Integer = DataGridView_defaultID.CurrentCellAddress.X
-        Dim Clicked_Row As Integer = DataGridView_defaultID.CurrentCellAddress.Y
+        Dim Clicked_Column As Integer = e.ColumnIndex
+        Dim Clicked_Row As Integer = e.RowIndex
+        ' A click on the column headers is no model and leaves the address as it is.
+        If Clicked_Row < 0 Then Exit Sub
 
 
         ' The address comes from the clicked row's index, not the cell text. Columns 0-2 give
-        ' row+1 plus 0, 10 or 20 per block of five rows, and columns 4-6 add 30 more; column 3 is
-        ' the spacer and is ignored. For example, row 6 gives 12 on the left and 42 on the right.
+        ' row+1 plus 0, 10 or 20 per block of five rows, and columns 4-6 add 30 more, except in the
+        ' fifth row of a block, which is empty there; column 3 is the spacer and is ignored. For
+        ' example, row 6 gives 12 on the left and 42 on the right.
         If Clicked_Row <= 4 And Clicked_Column <= 2 Then
             ' Setting Text raises TextChanged, which is what stores the value in
             ' Form1.StartScanAddress.
@@ -69,11 +76,11 @@ Public Class Form_Search
             TextBox_StartAddr.Text = Clicked_Row + 1 - 5 + 10
         ElseIf Clicked_Row >= 10 And Clicked_Row <= 14 And Clicked_Column <= 2 Then
             TextBox_StartAddr.Text = Clicked_Row + 1 - 10 + 20
-        ElseIf Clicked_Row <= 4 And Clicked_Row < 5 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
+        ElseIf Clicked_Row < 4 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
             TextBox_StartAddr.Text = Clicked_Row + 1 + 30
-        ElseIf Clicked_Row >= 5 And Clicked_Row < 10 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
+        ElseIf Clicked_Row >= 5 And Clicked_Row < 9 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
             TextBox_StartAddr.Text = Clicked_Row + 1 - 5 + 40
-        ElseIf Clicked_Row >= 10 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
+        ElseIf Clicked_Row >= 10 And Clicked_Row < 14 And Clicked_Column >= 4 And Clicked_Column <= 6 Then
             TextBox_StartAddr.Text = Clicked_Row + 1 - 10 + 50
         End If
 

@@ -21,7 +21,8 @@ Public Class Form_Upgrade
             ' no readable current version, so only the target version is shown.
             displaymessage = displaymessage + "(to" + TextBox_new_fw_version.Text.Substring(0, 4) + ")"
         Else
-            displaymessage = displaymessage + "(" + TextBox_cur_fw_version.Text.Substring(0, 4) + "to" + TextBox_new_fw_version.Text.Substring(0, 4) + ")"
+            ' Mid takes up to four characters, so the empty box of a port not yet opened gives "".
+            displaymessage = displaymessage + "(" + Mid(TextBox_cur_fw_version.Text, 1, 4) + "to" + TextBox_new_fw_version.Text.Substring(0, 4) + ")"
         End If
         Dim result = MessageBox.Show(displaymessage, caption, buttons, icon)
         Select Case result
@@ -82,7 +83,7 @@ Public Class Form_Upgrade
     Private Sub CheckSumCal()
         Dim S_byte() As Byte
 
-        Dim fs As System.IO.FileStream = System.IO.File.Open(TextBox_filepath.Text, System.IO.FileMode.Open)
+        Dim fs As System.IO.FileStream = System.IO.File.OpenRead(TextBox_filepath.Text)
         ReDim S_byte(47103)
         fs.Read(S_byte, 0, 47103)
         ' Each field is a little-endian 16-bit value shown high byte first. For example, bytes

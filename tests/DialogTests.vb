@@ -99,8 +99,13 @@ Class DialogTests
         Invoke(u, "CheckSumCal")
         Check(Dialogs.Seen.Any(Function(t) t.Contains("of bin file is invalid")) AndAlso Not u.btnFwUpdate.Enabled, "a bad checksum is refused")
         u.TextBox_filepath.Text = FirmwareImage(&H141, True)
-        Invoke(u, "CheckSumCal")
-        Check(u.btnFwUpdate.Enabled AndAlso u.TextBox_new_fw_version.Text.StartsWith("0141/"), "a good image is taken: " & u.TextBox_new_fw_version.Text)
+        Using reader As New FileStream(u.TextBox_filepath.Text, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Invoke(u, "CheckSumCal")
+        End Using
+        Check(u.btnFwUpdate.Enabled AndAlso u.TextBox_new_fw_version.Text.StartsWith("0141/"), "a good image is taken while another reader has it open: " & u.TextBox_new_fw_version.Text)
+        Dialogs.Answers.Enqueue(DialogResult.No)
+        u.btnFwUpdate.PerformClick()
+        Check(Dialogs.Seen.Contains("Are you sure to upgrade device fimrware?(to0141)"), "asked before the port is opened")
         u.cmbCOM.SelectedItem = Device.Port
         u.OpenCom.PerformClick()
         Same("0140/5A3C", u.TextBox_cur_fw_version.Text, "version before")
@@ -184,6 +189,9 @@ Class DialogTests
         c.TextBox_IDaddr.Text = "200"
         Check(Dialogs.Seen.Any(Function(t) t.StartsWith("device id is out of range")) AndAlso c.TextBox_IDaddr.Text = "127", "ID above 127")
         Same("FF7F007D0050", c.TextBox_PelcoD_Cmd_brightness.Text.Substring(0, 12), "frame for ID 127")
+        c.TextBox_IDaddr.Text = "-5"
+        Same("1|FF01007D0050", c.TextBox_IDaddr.Text & "|" & c.TextBox_PelcoD_Cmd_brightness.Text.Substring(0, 12), "ID below 1")
+        c.SendCmdtoUart("")
         c.Close()
     End Sub
 End Class

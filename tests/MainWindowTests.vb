@@ -63,12 +63,12 @@ Class MainWindow2Tests
         OpenToolSettings()
         w.TabControl2.SelectedIndex = 1
         Same("0140/5A3C|1234567890ABC|10088100|200/100|10,60,10,60|2018/01/10|09:30:00", String.Join("|", w.TextBox_Fac_FwVer.Text, w.TextBox_Fac_SN.Text, w.TextBox_Fac_Model.Text, w.TextBox_Fac_MaxCurrent.Text & "/" & w.TextBox_Fac_DefCurrent.Text, String.Join(",", w.TextBox_Fac_Lens1_StartAngle.Text, w.TextBox_Fac_Lens1Angle.Text, w.TextBox_Fac_Lens2_StartAngle.Text, w.TextBox_Fac_Lens2Angle.Text), w.TextBox_Fac_Date.Text, w.TextBox_Fac_Time.Text), "factory code")
-        w.TextBox_Fac_SN.Text = "FEDCBA9876543" : w.TextBox_Fac_Model.Text = "20088200"
+        w.TextBox_Fac_SN.Text = "FEDCBA9876543" : w.TextBox_Fac_Model.Text = "20088200" : w.TextBox_Fac_DefCurrent.Text = "10"
         w.TextBox_Fac_Lens1Angle.Text = "45" : w.TextBox_Fac_Date.Text = "2024/12/31" : w.TextBox_Fac_Time.Text = "23:58:07"
         w.Button_fac_upload.PerformClick()
         w.TextBox_Fac_SN.Text = "" : w.TextBox_Fac_Date.Text = ""
         w.Button_sync_factorycode.PerformClick()
-        Same("FEDCBA9876543|20088200|45|2024/12/31|23:58:07", String.Join("|", w.TextBox_Fac_SN.Text, w.TextBox_Fac_Model.Text, w.TextBox_Fac_Lens1Angle.Text, w.TextBox_Fac_Date.Text, w.TextBox_Fac_Time.Text), "written factory code")
+        Same("FEDCBA9876543|20088200|200/10|45|2024/12/31|23:58:07", String.Join("|", w.TextBox_Fac_SN.Text, w.TextBox_Fac_Model.Text, w.TextBox_Fac_MaxCurrent.Text & "/" & w.TextBox_Fac_DefCurrent.Text, w.TextBox_Fac_Lens1Angle.Text, w.TextBox_Fac_Date.Text, w.TextBox_Fac_Time.Text), "written factory code")
         w.TabControl2.SelectedIndex = 0
         Device.Start()
     End Sub
@@ -158,10 +158,12 @@ Class MainWindow3Tests
         w.TextBox_MaxDutyI8.Text = "80" : w.TextBox_MinDutyI8.Text = "5"
         w.TextBox_MaxDutyW5.Text = "70" : w.TextBox_MinDutyW5.Text = "6"
         w.Button_ApplyDuty.PerformClick()
-        w.TextBox_MaxDutyI8.Text = "" : w.TextBox_MinDutyW5.Text = ""
+        w.TextBox_MaxDutyI8.Text = "60" : w.TextBox_MinDutyW5.Text = ""
+        w.Button_ApplyDuty.PerformClick()
+        Check(Dialogs.Seen.Contains("duty is out of range (0~255)"), "an empty box is refused")
         w.Button_sync_factorycode.PerformClick()
         w.TabControl2.SelectedIndex = 0
-        Same("80/5/91/11/70/6", String.Join("/", w.TextBox_MaxDutyI8.Text, w.TextBox_MinDutyI8.Text, w.TextBox_MaxDutyI9.Text, w.TextBox_MinDutyI9.Text, w.TextBox_MaxDutyW5.Text, w.TextBox_MinDutyW5.Text), "duty limits")
+        Same("80/5/91/11/70/6", String.Join("/", w.TextBox_MaxDutyI8.Text, w.TextBox_MinDutyI8.Text, w.TextBox_MaxDutyI9.Text, w.TextBox_MinDutyI9.Text, w.TextBox_MaxDutyW5.Text, w.TextBox_MinDutyW5.Text), "duty limits, none sent with the empty box")
     End Sub
 
     Public Shared Sub WideTeleAndTheAngleBarMoveTheLens()

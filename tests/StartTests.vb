@@ -14,5 +14,7 @@ Class StartTests
         Window().SendCommandAndRecv(1, 21, 0, 8)
         Same("FF011510088100AF", HexOf(Window().ReplyMsg.Take(8)), "model reply")
         Same("CM48I8-1040", Window().Get_DeviceName(), "model name")
+        Invoke(Window(), "SendCommandByteAndRecv", 1, &H22, 0, 0, 0, 0, 8)
+        Same("FF0122", HexOf(Window().ReplyMsg.Take(3)), "clock date reply to a byte command")
     End Sub
 End Class

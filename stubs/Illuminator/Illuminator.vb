@@ -228,7 +228,7 @@ Module Illuminator
     End Sub
 
     Function FwDecimal() As Integer
-        Return CInt(FwVersion.ToString("X4"))
+        Return CInt(Val(FwVersion.ToString("X4")))
     End Function
 
     ''' <summary>The lens moves while Wide or Tele is held, 20000 steps a second.</summary>
