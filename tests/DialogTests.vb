@@ -109,6 +109,7 @@ Class DialogTests
         u.cmbCOM.SelectedItem = Device.Port
         u.OpenCom.PerformClick()
         Same("0140/5A3C", u.TextBox_cur_fw_version.Text, "version before")
+        Same(-2, New ObvaVex.XModem1.XModem(Window().SerialPort1).XmodemTransmit(New Byte(99) {}, 100), "XModem gives up when no receiver asks")
         u.btnFwUpdate.PerformClick()
         Check(Dialogs.Seen.Any(Function(t) t.StartsWith("F/W upgrade Complete! Current F/W version: 0141/" & u.TextBox_new_fw_version.Text.Substring(5))), "upgrade done: " & String.Join("|", Dialogs.Seen))
         Same(100, u.ProgressBar1.Value, "progress")

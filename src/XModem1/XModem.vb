@@ -101,9 +101,14 @@ Public Class XModem
                 xbuff(0) = CByte(c)
 
                 ' next two chars are the packet number and the 1's complement of it
-                For j = 0 To bufsz + (If(useCRC, 1, 0)) + 3 - 1
-                    xbuff(j + 1) = CByte(Form1.SerialPort1.ReadByte())
-                Next
+                ' A sender that stalls mid-packet cancels the transfer.
+                Try
+                    For j = 0 To bufsz + (If(useCRC, 1, 0)) + 3 - 1
+                        xbuff(j + 1) = CByte(Form1.SerialPort1.ReadByte())
+                    Next
+                Catch ex As TimeoutException
+                    Exit While
+                End Try
 
                 ' validate the data
                 ' if it fails, we send a NAK, and wait for the correct packet
@@ -123,6 +128,10 @@ Public Class XModem
                     If packetno >= 256 Then
                         packetno = 0
                     End If
+                ElseIf xbuff(1) = CByte(Not xbuff(2)) AndAlso xbuff(1) = (packetno + 255) Mod 256 AndAlso check(useCRC, xbuff, 3, bufsz) Then
+                    ' The previous packet again: the sender missed its ACK, so it is acknowledged
+                    ' once more and not kept twice.
+                    writeByte(ACK)
                 Else
                     ' failure, request re-send
                     writeByte(NAK)
@@ -138,7 +147,12 @@ Public Class XModem
                 Form1.SerialPort1.ReadTimeout = 500
                 ' Only a second CAN ends the transfer. A lone CAN is ignored and the loop waits
                 ' for the next byte.
-                If Form1.SerialPort1.ReadByte() = CAN Then
+                Try
+                    c = Form1.SerialPort1.ReadByte()
+                Catch ex As TimeoutException
+                    c = 0
+                End Try
+                If c = CAN Then
                     Form1.SerialPort1.DiscardInBuffer()
                     writeByte(ACK)
                     ' cancelled, return null
@@ -210,7 +224,12 @@ Public Class XModem
             Form1.SerialPort1.DiscardInBuffer()
             System.Threading.Thread.Sleep(50)
             Form1.SerialPort1.ReadTimeout = 500
-            c = Form1.SerialPort1.ReadByte()
+            ' A read that times out gives -1 and counts as one of the retries below.
+            Try
+                c = Form1.SerialPort1.ReadByte()
+            Catch ex As TimeoutException
+                c = -1
+            End Try
             If c >= 0 Then
                 ' CRC mode - start sending the file
                 If c = C_pad Then
@@ -228,11 +247,15 @@ Public Class XModem
                 ' cancel request sent from the receiver
                 If c = CAN Then
                     Form1.SerialPort1.ReadTimeout = 500
-                    If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
-                        writeByte(ACK)
-                        Form1.SerialPort1.DiscardInBuffer()
-                        Return -1
-                    End If
+                    ' A lone CAN followed by silence is ignored.
+                    Try
+                        If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
+                            writeByte(ACK)
+                            Form1.SerialPort1.DiscardInBuffer()
+                            Return -1
+                        End If
+                    Catch ex As TimeoutException
+                    End Try
                 End If
             End If
             ' Up to 16 reads, each with a 500 ms timeout.
@@ -341,7 +364,13 @@ Public Class XModem
                     ' if an ACK returned, increment the packet number and data length transferred
                     ' exit if CAN characters are received
                     Form1.SerialPort1.ReadTimeout = 5000
-                    c = Form1.SerialPort1.ReadByte()
+                    ' A read that times out gives -1, which is shown below, and the block is sent
+                    ' again.
+                    Try
+                        c = Form1.SerialPort1.ReadByte()
+                    Catch ex As TimeoutException
+                        c = -1
+                    End Try
                     If c >= 0 Then
                         If c = ACK Then
                             ' Progress always advances by a full 1024, including the final short
@@ -358,11 +387,15 @@ Public Class XModem
                             wait_ACK = True
                         End If
                         If c = CAN Then
-                            If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
-                                writeByte(ACK)
-                                Form1.SerialPort1.DiscardInBuffer()
-                                Return -1
-                            End If
+                            ' A lone CAN followed by silence is ignored.
+                            Try
+                                If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
+                                    writeByte(ACK)
+                                    Form1.SerialPort1.DiscardInBuffer()
+                                    Return -1
+                                End If
+                            Catch ex As TimeoutException
+                            End Try
                         End If
                         If c = NAK Then
                             ' ignore, retry
