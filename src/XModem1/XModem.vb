@@ -102,13 +102,11 @@ Public Class XModem
 
                 ' next two chars are the packet number and the 1's complement of it
                 ' A sender that stalls mid-packet cancels the transfer.
-                Try
-                    For j = 0 To bufsz + (If(useCRC, 1, 0)) + 3 - 1
-                        xbuff(j + 1) = CByte(Form1.SerialPort1.ReadByte())
-                    Next
-                Catch ex As TimeoutException
-                    Exit While
-                End Try
+                For j = 0 To bufsz + (If(useCRC, 1, 0)) + 3 - 1
+                    c = readByte()
+                    If c < 0 Then Exit While
+                    xbuff(j + 1) = CByte(c)
+                Next
 
                 ' validate the data
                 ' if it fails, we send a NAK, and wait for the correct packet
@@ -147,12 +145,7 @@ Public Class XModem
                 Form1.SerialPort1.ReadTimeout = 500
                 ' Only a second CAN ends the transfer. A lone CAN is ignored and the loop waits
                 ' for the next byte.
-                Try
-                    c = Form1.SerialPort1.ReadByte()
-                Catch ex As TimeoutException
-                    c = 0
-                End Try
-                If c = CAN Then
+                If readByte() = CAN Then
                     Form1.SerialPort1.DiscardInBuffer()
                     writeByte(ACK)
                     ' cancelled, return null
@@ -225,11 +218,7 @@ Public Class XModem
             System.Threading.Thread.Sleep(50)
             Form1.SerialPort1.ReadTimeout = 500
             ' A read that times out gives -1 and counts as one of the retries below.
-            Try
-                c = Form1.SerialPort1.ReadByte()
-            Catch ex As TimeoutException
-                c = -1
-            End Try
+            c = readByte()
             If c >= 0 Then
                 ' CRC mode - start sending the file
                 If c = C_pad Then
@@ -248,14 +237,11 @@ Public Class XModem
                 If c = CAN Then
                     Form1.SerialPort1.ReadTimeout = 500
                     ' A lone CAN followed by silence is ignored.
-                    Try
-                        If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
-                            writeByte(ACK)
-                            Form1.SerialPort1.DiscardInBuffer()
-                            Return -1
-                        End If
-                    Catch ex As TimeoutException
-                    End Try
+                    If InlineAssignHelper(c, readByte()) = CAN Then
+                        writeByte(ACK)
+                        Form1.SerialPort1.DiscardInBuffer()
+                        Return -1
+                    End If
                 End If
             End If
             ' Up to 16 reads, each with a 500 ms timeout.
@@ -366,11 +352,7 @@ Public Class XModem
                     Form1.SerialPort1.ReadTimeout = 5000
                     ' A read that times out gives -1, which is shown below, and the block is sent
                     ' again.
-                    Try
-                        c = Form1.SerialPort1.ReadByte()
-                    Catch ex As TimeoutException
-                        c = -1
-                    End Try
+                    c = readByte()
                     If c >= 0 Then
                         If c = ACK Then
                             ' Progress always advances by a full 1024, including the final short
@@ -388,14 +370,11 @@ Public Class XModem
                         End If
                         If c = CAN Then
                             ' A lone CAN followed by silence is ignored.
-                            Try
-                                If InlineAssignHelper(c, Form1.SerialPort1.ReadByte()) = CAN Then
-                                    writeByte(ACK)
-                                    Form1.SerialPort1.DiscardInBuffer()
-                                    Return -1
-                                End If
-                            Catch ex As TimeoutException
-                            End Try
+                            If InlineAssignHelper(c, readByte()) = CAN Then
+                                writeByte(ACK)
+                                Form1.SerialPort1.DiscardInBuffer()
+                                Return -1
+                            End If
                         End If
                         If c = NAK Then
                             ' ignore, retry
@@ -445,6 +424,15 @@ Public Class XModem
     Private Sub writeBuffer(ByVal xbuff As Byte(), ByVal size As Integer)
         Form1.SerialPort1.Write(xbuff, 0, size)
     End Sub
+
+    ' read a single byte from the serial port, or -1 when none comes within its read timeout
+    Private Function readByte() As Integer
+        Try
+            Return Form1.SerialPort1.ReadByte()
+        Catch ex As TimeoutException
+            Return -1
+        End Try
+    End Function
 
     ' write a single byte to the serial port
     Private Sub writeByte(ByVal b As Byte)
