@@ -428,10 +428,10 @@ Partial Public Class Form1
             ' 'C' means the bootloader is still waiting for a file.
             If t_data = 67 Then
                 Form_Upgrade.TextBox_log.Text &= "still in upgrade mode" & vbCrLf
-                UpgradeUpgrade_SuccessFlag = 0
+                Upgrade_SuccessFlag = 0
             Else
                 Form_Upgrade.TextBox_log.Text &= "No response" & vbCrLf
-                UpgradeUpgrade_SuccessFlag = 0
+                Upgrade_SuccessFlag = 0
             End If
             Exit Sub
 
@@ -445,7 +445,7 @@ Partial Public Class Form1
 
             Form_Upgrade.TextBox_log.Refresh()
 
-            UpgradeUpgrade_SuccessFlag = 1
+            Upgrade_SuccessFlag = 1
             Form_Upgrade.ToolStripStatusLabel_Status.Text &= "Done"
 
             MsgBox("F/W upgrade Complete! Current F/W version: " & ver_str)

@@ -71,7 +71,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Function PelcoD_GetLEDduration()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H26, &H6D, &H0, 0, &H0}
-        Dim temp4 As Integer
+        Dim duration As Integer
 
         PelcoD_command(1) = DeviceID
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
@@ -82,10 +82,10 @@ Partial Public Class Form1
             Dim LEDdurationTime() As Byte = {0, 0}
 
             ' Example: reply bytes 0x01 and 0x2C give (1 << 8) Or 44 = 300.
-            temp4 = ReplyMsg(4)
-            temp4 = temp4 << 8
-            temp4 = temp4 Or ReplyMsg(5)
-            Return temp4
+            duration = ReplyMsg(4)
+            duration = duration << 8
+            duration = duration Or ReplyMsg(5)
+            Return duration
         Else
             Return 0
         End If
@@ -389,7 +389,7 @@ Partial Public Class Form1
 
     Public Function PelcoD_GetZoomPosition()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H55, &H0, 0, &H0}
-        Dim temp6 As Integer
+        Dim position As Integer
 
 
         PelcoD_command(1) = DeviceID
@@ -398,11 +398,11 @@ Partial Public Class Form1
 
         ' The reply echo is not checked here, so whatever is in ReplyMsg is combined. Example:
         ' 0x01 and 0x2C give 300.
-        temp6 = ReplyMsg(4)
-        temp6 = temp6 << 8
-        temp6 = temp6 Or ReplyMsg(5)
+        position = ReplyMsg(4)
+        position = position << 8
+        position = position Or ReplyMsg(5)
 
-        Return temp6
+        Return position
 
     End Function
 
@@ -433,7 +433,7 @@ Partial Public Class Form1
 
     Public Function PelcoD_GetClockDate()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H10, &H6D, &H0, 0, &H0}
-        Dim This_era() As Integer = {0, 0, 0}
+        Dim This_date() As Integer = {0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -442,26 +442,26 @@ Partial Public Class Form1
 
         ' The year spans reply bytes 2 and 3, high byte first. Example: 0x08, 0x33 gives 0x833 =
         ' 2099, the cap below.
-        This_era(0) = ReplyMsg(2)
-        This_era(0) = This_era(0) << 8
-        This_era(0) = This_era(0) Or ReplyMsg(3)
-        This_era(1) = ReplyMsg(4)
-        This_era(2) = ReplyMsg(5)
+        This_date(0) = ReplyMsg(2)
+        This_date(0) = This_date(0) << 8
+        This_date(0) = This_date(0) Or ReplyMsg(3)
+        This_date(1) = ReplyMsg(4)
+        This_date(2) = ReplyMsg(5)
 
         ' Year, month and day are capped only from above at 2099, 12 and 31. A month or day of 0
         ' passes through.
-        If This_era(0) > &H833 Then
-            This_era(0) = &H833
+        If This_date(0) > &H833 Then
+            This_date(0) = &H833
         End If
 
-        If This_era(1) > &HC Then
-            This_era(1) = &HC
+        If This_date(1) > &HC Then
+            This_date(1) = &HC
         End If
 
-        If This_era(2) > &H1F Then
-            This_era(2) = &H1F
+        If This_date(2) > &H1F Then
+            This_date(2) = &H1F
         End If
-        Return This_era
+        Return This_date
 
     End Function
 
@@ -742,7 +742,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Function PelcoD_GetSerialNum()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H73, &H0, 0, &H0}
-        Dim version() As Integer = {0, 0, 0, 0, 0, 0, 0, 0}
+        Dim serial() As Integer = {0, 0, 0, 0, 0, 0, 0, 0}
 
         PelcoD_command(1) = DeviceID
         PelcoD_command(2) = &H8
@@ -751,27 +751,27 @@ Partial Public Class Form1
 
         ' The first half must be copied before the second send, because that send may replace
         ' ReplyMsg.
-        version(0) = ReplyMsg(2)
-        version(1) = ReplyMsg(3)
-        version(2) = ReplyMsg(4)
-        version(3) = ReplyMsg(5)
+        serial(0) = ReplyMsg(2)
+        serial(1) = ReplyMsg(3)
+        serial(2) = ReplyMsg(4)
+        serial(3) = ReplyMsg(5)
 
         PelcoD_command(1) = DeviceID
         PelcoD_command(2) = &HA
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        version(4) = ReplyMsg(2)
-        version(5) = ReplyMsg(3)
-        version(6) = ReplyMsg(4)
-        version(7) = ReplyMsg(5)
-        Return version
+        serial(4) = ReplyMsg(2)
+        serial(5) = ReplyMsg(3)
+        serial(6) = ReplyMsg(4)
+        serial(7) = ReplyMsg(5)
+        Return serial
     End Function
 
 
     Public Function PelcoD_GetModelID()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H73, &H0, 0, &H0}
-        Dim version() As Integer = {0, 0, 0, 0}
+        Dim model_id() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -779,17 +779,17 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        version(0) = ReplyMsg(2)
-        version(1) = ReplyMsg(3)
-        version(2) = ReplyMsg(4)
-        version(3) = ReplyMsg(5)
-        Return version
+        model_id(0) = ReplyMsg(2)
+        model_id(1) = ReplyMsg(3)
+        model_id(2) = ReplyMsg(4)
+        model_id(3) = ReplyMsg(5)
+        Return model_id
     End Function
 
 
     Public Function PelcoD_GetCurrent()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H73, &H0, 0, &H0}
-        Dim version() As Integer = {0, 0, 0, 0}
+        Dim current() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -797,17 +797,17 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        version(0) = ReplyMsg(2)
-        version(1) = ReplyMsg(3)
-        version(2) = ReplyMsg(4)
-        version(3) = ReplyMsg(5)
-        Return version
+        current(0) = ReplyMsg(2)
+        current(1) = ReplyMsg(3)
+        current(2) = ReplyMsg(4)
+        current(3) = ReplyMsg(5)
+        Return current
     End Function
 
 
     Public Function PelcoD_GetFacDate()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H73, &H0, 0, &H0}
-        Dim version() As Integer = {0, 0, 0, 0}
+        Dim fac_date() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -815,17 +815,17 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        version(0) = ReplyMsg(2)
-        version(1) = ReplyMsg(3)
-        version(2) = ReplyMsg(4)
-        version(3) = ReplyMsg(5)
-        Return version
+        fac_date(0) = ReplyMsg(2)
+        fac_date(1) = ReplyMsg(3)
+        fac_date(2) = ReplyMsg(4)
+        fac_date(3) = ReplyMsg(5)
+        Return fac_date
     End Function
 
 
     Public Function PelcoD_GetFacTime()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H73, &H0, 0, &H0}
-        Dim version() As Integer = {0, 0, 0, 0}
+        Dim fac_time() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -833,11 +833,11 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        version(0) = ReplyMsg(2)
-        version(1) = ReplyMsg(3)
-        version(2) = ReplyMsg(4)
-        version(3) = ReplyMsg(5)
-        Return version
+        fac_time(0) = ReplyMsg(2)
+        fac_time(1) = ReplyMsg(3)
+        fac_time(2) = ReplyMsg(4)
+        fac_time(3) = ReplyMsg(5)
+        Return fac_time
     End Function
 
     ''' <summary>
@@ -885,7 +885,7 @@ Partial Public Class Form1
 
     Public Function PelcoD_GetDiagMaxVoltage()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H6F, &H0, 0, &H0}
-        Dim DiagTemperature() As Integer = {0, 0, 0, 0}
+        Dim voltage() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -893,11 +893,11 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        DiagTemperature(0) = ReplyMsg(2)
-        DiagTemperature(1) = ReplyMsg(3)
-        DiagTemperature(2) = ReplyMsg(4)
-        DiagTemperature(3) = ReplyMsg(5)
-        Return DiagTemperature
+        voltage(0) = ReplyMsg(2)
+        voltage(1) = ReplyMsg(3)
+        voltage(2) = ReplyMsg(4)
+        voltage(3) = ReplyMsg(5)
+        Return voltage
     End Function
 
 
@@ -916,7 +916,7 @@ Partial Public Class Form1
 
     Public Function PelcoD_GetDiagCurVoltage()
         Dim PelcoD_command() As Byte = {&HFF, &H0, &H0, &H6F, &H0, 0, &H0}
-        Dim DiagTemperature() As Integer = {0, 0, 0, 0}
+        Dim voltage() As Integer = {0, 0, 0, 0}
 
 
         PelcoD_command(1) = DeviceID
@@ -924,11 +924,11 @@ Partial Public Class Form1
         PelcoD_command(6) = checksumCal7b(PelcoD_command)
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
-        DiagTemperature(0) = ReplyMsg(2)
-        DiagTemperature(1) = ReplyMsg(3)
-        DiagTemperature(2) = ReplyMsg(4)
-        DiagTemperature(3) = ReplyMsg(5)
-        Return DiagTemperature
+        voltage(0) = ReplyMsg(2)
+        voltage(1) = ReplyMsg(3)
+        voltage(2) = ReplyMsg(4)
+        voltage(3) = ReplyMsg(5)
+        Return voltage
     End Function
 
 

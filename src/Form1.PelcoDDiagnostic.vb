@@ -285,7 +285,7 @@ Partial Public Class Form1
     ''' Zoom runs only while the button is held: MouseDown starts it and MouseUp sends a frame with
     ''' both command bytes zero to stop it. Without that stop frame the lens keeps moving.
     ''' </summary>
-    Private Sub Button1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Wide.MouseDown
+    Private Sub Button_Wide_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Wide.MouseDown
         Dim data As Byte() = New Byte(6) {&HFF, &H0, &H0, &H40, &H0, &H0, &H0} 'PelcoD command
 
         data(1) = DeviceID
@@ -294,7 +294,7 @@ Partial Public Class Form1
 
         PelcoD_SendAndRecv(data, 0)
     End Sub
-    Private Sub Button1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Wide.MouseUp
+    Private Sub Button_Wide_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Wide.MouseUp
         Dim data As Byte() = New Byte(6) {&HFF, &H0, &H0, &H0, &H0, &H0, &H0} 'PelcoD command
 
         data(1) = DeviceID
@@ -306,7 +306,7 @@ Partial Public Class Form1
         Get_LensPosition()
     End Sub
 
-    Private Sub Button2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Tele.MouseDown
+    Private Sub Button_Tele_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Tele.MouseDown
         Dim data As Byte() = New Byte(6) {&HFF, &H0, &H0, &H20, &H0, &H0, &H0} 'PelcoD command
 
         data(1) = DeviceID
@@ -315,7 +315,7 @@ Partial Public Class Form1
 
         PelcoD_SendAndRecv(data, 0)
     End Sub
-    Private Sub Button2_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Tele.MouseUp
+    Private Sub Button_Tele_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Tele.MouseUp
         Dim data As Byte() = New Byte(6) {&HFF, &H0, &H0, &H0, &H0, &H0, &H0} 'PelcoD command
 
         data(1) = DeviceID

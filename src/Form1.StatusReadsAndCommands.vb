@@ -569,9 +569,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub StatusStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles StatusStrip1.ItemClicked
-        a = a + 1
+        StatusStripClicks = StatusStripClicks + 1
         ' The counter is not reset here, so every click after the tenth leaves the button visible.
-        If a > 10 Then
+        If StatusStripClicks > 10 Then
             Button_ToolSetting.Visible = True
         End If
     End Sub

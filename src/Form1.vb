@@ -138,7 +138,7 @@ Partial Public Class Form1
     Dim scantime As Integer                           ' scan time to collect available com ports
     Dim Sync_Action As Integer
     Dim DeviceSearchEnable As Integer
-    Dim a As Integer                                  ' clicks on the status strip
+    Dim StatusStripClicks As Integer                  ' clicks on the status strip
     ''' <summary>
     ''' Date fields hold Date.MinValue until they are assigned, so a difference taken before both
     ''' ends are set spans from that default.
@@ -153,7 +153,7 @@ Partial Public Class Form1
 #End Region
 
     Public Previous_BinFile As String
-    Public UpgradeUpgrade_SuccessFlag As Integer
+    Public Upgrade_SuccessFlag As Integer
     Dim deviceFwVer As Integer
     Dim drv_type As String
 

@@ -106,7 +106,7 @@ Public Class Form_BaudScan
         Timer1.Enabled = True
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button_ok.Click
+    Private Sub Button_ok_Click(sender As System.Object, e As System.EventArgs) Handles Button_ok.Click
         ' 8 marks nothing found; the current selection is then left unchanged.
         If FoundBR < 8 Then
             Form1.ComboBox_baudrate.SelectedIndex = FoundBR

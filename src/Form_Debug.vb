@@ -129,7 +129,7 @@ Public Class Form_Debug
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_cmdlist.SelectedIndexChanged
+    Private Sub ComboBox_cmdlist_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_cmdlist.SelectedIndexChanged
         '選擇command中的格式內容
         Select Case ComboBox_cmdlist.SelectedIndex
             Case 0 'Standard - nop

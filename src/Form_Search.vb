@@ -1,6 +1,6 @@
 Public Class Form_Search
 
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_StartAddr.TextChanged
+    Private Sub TextBox_StartAddr_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_StartAddr.TextChanged
         ' Non-numeric or empty text is ignored, so StartScanAddress keeps its last value.
         If Not IsNumeric(TextBox_StartAddr.Text) Then Exit Sub
         ' The string is compared numerically here. Above 127 or below 0 only the error is shown,
@@ -15,7 +15,7 @@ Public Class Form_Search
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button_StartSearch.Click
+    Private Sub Button_StartSearch_Click(sender As System.Object, e As System.EventArgs) Handles Button_StartSearch.Click
         Form1.ClearTreeViewList()   ' always clear TreeView
         Form_ScanDevice.Show()
         ' to locate the Form near the center of the screen

@@ -1,6 +1,6 @@
 Public Class Form_Timer
 
-    Private Sub Form7_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Timer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Setting Value throws if the main window's number is outside this control's range (0-23
         ' hours, 0-60 minutes or seconds).
         NumericUpDown_ON_HH.Value = Form1.NumericUpDown_On_H.Value

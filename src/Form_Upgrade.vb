@@ -31,7 +31,7 @@ Public Class Form_Upgrade
                 Form1.FwUpgrade()
                 ' On failure the port is closed, so the user must press OPEN COM again before
                 ' retrying.
-                If (Form1.UpgradeUpgrade_SuccessFlag = 0) Then
+                If (Form1.Upgrade_SuccessFlag = 0) Then
                     MsgBox("Upgrade fail!!!Please try again!")
                     TextBox_log.Text += "upgrade again!" & vbNewLine   'add to log
                     Form1.CloseSerialPort()
@@ -46,7 +46,7 @@ Public Class Form_Upgrade
 
     End Sub
 
-    Private Sub Form6_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Upgrade_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Centres the form on its screen. BoundsSpecified.Location leaves the size unchanged.
         Me.SetBounds((Screen.GetBounds(Me).Width / 2) - (Me.Width / 2), (Screen.GetBounds(Me).Height / 2) - (Me.Height / 2), Me.Width, Me.Height, BoundsSpecified.Location)

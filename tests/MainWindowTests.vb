@@ -44,7 +44,7 @@ Class MainWindowTests
     End Sub
 End Class
 
-Class MainWindow2Tests
+Class MainWindowReadTests
     Public Shared Sub PelcoDSyncShowsWhatTheDeviceHolds()
         SelectDevice()
         Dim w As Form1 = Window()
@@ -88,7 +88,7 @@ Class MainWindow2Tests
     End Sub
 End Class
 
-Class MainWindow3Tests
+Class MainWindowSettingsTests
     Public Shared Sub ApplyWritesTheConfigurationAndTheProgramFollowsANewIdAndRate()
         SelectDevice()
         Dim w As Form1 = Window()
@@ -241,7 +241,7 @@ Class MainWindow3Tests
         Dialogs.Answers.Enqueue(DialogResult.No)
         w.Close()
         Check(Dialogs.Seen.Contains("Are you sure to exit?") AndAlso w.Visible, "closing asks and No keeps the window")
-        w.GetType().GetField("a", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, 0)
+        w.GetType().GetField("StatusStripClicks", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, 0)
         w.Button_ToolSetting.Visible = False
         For i As Integer = 1 To 10
             Invoke(w.StatusStrip1, "OnItemClicked", New ToolStripItemClickedEventArgs(w.ToolStripStatusLabel6))

@@ -1,6 +1,6 @@
 Imports ObvaVex
 
-''' <summary>The reply checks and the no-device paths that every job rests on.</summary>
+''' <summary>The reply checks and the no-device paths that every exchange rests on.</summary>
 Class ProtocolRulesTests
     Public Shared Sub ReplyChecksumRules()
         Dim w As Form1 = Window()
