@@ -30,18 +30,18 @@ Partial Public Class Form1
                 End If
 
                 'LED Temperature
-                Config_LED_Temperature_Max = CInt(Conv_2sCompToInteger(ReplyMsg(3)))
-                Config_LED_Temperature_Cur = CInt(Conv_2sCompToInteger(ReplyMsg(4)))
+                Config_LED_Temperature_Max = Conv_2sCompToInteger(ReplyMsg(3))
+                Config_LED_Temperature_Cur = Conv_2sCompToInteger(ReplyMsg(4))
 
-                Config_MCU_Temperature_Max = CInt(Conv_2sCompToInteger(ReplyMsg(5)))
-                Config_MCU_Temperature_Cur = CInt(Conv_2sCompToInteger(ReplyMsg(6)))
+                Config_MCU_Temperature_Max = Conv_2sCompToInteger(ReplyMsg(5))
+                Config_MCU_Temperature_Cur = Conv_2sCompToInteger(ReplyMsg(6))
             Else
                 tmp_data = PelcoD_GetDiagTemperature()
 
-                Config_LED_Temperature_Max = CInt(Conv_2sCompToInteger(tmp_data(0)))
-                Config_LED_Temperature_Cur = CInt(Conv_2sCompToInteger(tmp_data(1)))
-                Config_MCU_Temperature_Max = CInt(Conv_2sCompToInteger(tmp_data(2)))
-                Config_MCU_Temperature_Cur = CInt(Conv_2sCompToInteger(tmp_data(3)))
+                Config_LED_Temperature_Max = Conv_2sCompToInteger(tmp_data(0))
+                Config_LED_Temperature_Cur = Conv_2sCompToInteger(tmp_data(1))
+                Config_MCU_Temperature_Max = Conv_2sCompToInteger(tmp_data(2))
+                Config_MCU_Temperature_Cur = Conv_2sCompToInteger(tmp_data(3))
             End If
 
             TextBox_LED_Temp.Text = "Max: " & Config_LED_Temperature_Max & "°C, Cur: " & Config_LED_Temperature_Cur & "°C"
@@ -174,8 +174,8 @@ Partial Public Class Form1
                 ' Only bytes 2 and 3 hold the voltage, as a 16-bit millivolt value. Example: &H0C,
                 ' &H80 gives 3200 mV.
                 tmp_data = PelcoD_GetDiagLEDVoltage(0)
-                ReplyMsg(5) = CInt(tmp_data(2))
-                ReplyMsg(6) = CInt(tmp_data(3))
+                ReplyMsg(5) = tmp_data(2)
+                ReplyMsg(6) = tmp_data(3)
             End If
 
             tmp_int = ReplyMsg(5)
@@ -403,9 +403,8 @@ Partial Public Class Form1
         TimeDelay(500)
 
 
-        ' Command &H16 reads the firmware version. A correct 8-byte reply means the new image
-        ' booted.
-        SendCommandAndRecv(Form_Upgrade.NumericUpDown_DeviceID.Value, &H16, 0, 8)
+        ' A correct 8-byte reply to the firmware version read means the new image booted.
+        SendCommandAndRecv(Form_Upgrade.NumericUpDown_DeviceID.Value, Command.Get_FwVersion, 0, 8)
 
         System.Threading.Thread.Sleep(200)
         'read f/w ver

@@ -13,7 +13,7 @@ Partial Public Class Form1
 
             If CheckBox_PelcoD_EN.Checked = False Then
                 'get fw version
-                SendCommandAndRecv(DeviceID, 22, 0, 8)
+                SendCommandAndRecv(DeviceID, Command.Get_FwVersion, 0, 8)
                 If CheckReplyDataCorrect(8) = 0 Then
                     Sync_Action = 0
                     Exit Sub

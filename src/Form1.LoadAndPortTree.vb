@@ -109,7 +109,6 @@ Partial Public Class Form1
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Node As TreeNode = TreeView_ComPort.Nodes(0)
-        Dim nn As TreeNode
 
 
         Me.Width = Me.Width - 193

@@ -1,6 +1,5 @@
 Imports System.IO.Ports
 Imports ObvaVex.XModem1
-Imports ObvaVex.WaitFormUtility
 Imports System.ComponentModel
 
 Partial Public Class Form1

@@ -79,8 +79,6 @@ Partial Public Class Form1
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
         If ReplyMsg(3) = PelcoD_command(3) + 4 Then
-            Dim LEDdurationTime() As Byte = {0, 0}
-
             ' Example: reply bytes 0x01 and 0x2C give (1 << 8) Or 44 = 300.
             duration = ReplyMsg(4)
             duration = duration << 8
@@ -227,7 +225,6 @@ Partial Public Class Form1
         Call PelcoD_SendAndRecv(PelcoD_command, 7)
 
         If ReplyMsg(3) = PelcoD_command(3) + 4 Then
-            Dim LedControl() As Byte = {0, 0}
             ' A reply above 6 is reported as 5. Values 0 through 6 pass through unchanged.
             If ReplyMsg(5) > &H6 Then
                 Return 5

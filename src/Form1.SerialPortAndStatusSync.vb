@@ -149,7 +149,7 @@ Partial Public Class Form1
             End If
 
             ' For testing only
-            SendCommandAndRecv(DeviceID, Command.Pelco_D_QueryLastPanFrameSent, 0, 8)
+            SendCommandAndRecv(DeviceID, Command.Get_FwVersion, 0, 8)
 
             If CheckReplyDataCorrect(8) = 0 Then        ' No Unit
                 Form_Debug.RichTextBox_TXRX.AppendText("didn't receive reply data" & vbNewLine)
@@ -161,7 +161,7 @@ Partial Public Class Form1
                 ' Each reply byte becomes two hex digits, and the pair is then parsed as decimal,
                 ' e.g. bytes 01 and 42 give "0142" and then 142. Val stops at a hex digit A to F,
                 ' so bytes 01 and 4A give 14.
-                fw_str = CStr(ReplyMsg(3).ToString("X2") & ReplyMsg(4).ToString("X2"))
+                fw_str = ReplyMsg(3).ToString("X2") & ReplyMsg(4).ToString("X2")
                 deviceFwVer = Val(fw_str.Substring(0, 4))
                 Debug.Print("Fw ver: " & CStr(deviceFwVer))
 
@@ -547,7 +547,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function GetReplyMsg(ByVal Len As Integer)
         Dim idx, idx2, byteslen, readlenstart As Integer
-        Dim inData(8), inByte As Byte
+        Dim inByte As Byte
         Dim buffer() As Byte
         Dim mynum As Integer = 0
 
@@ -580,7 +580,7 @@ Partial Public Class Form1
                         readlenstart = mynum - idx
                         myDateEnds = Now()
                         For idx2 = 0 To Len - 1
-                            ReplyMsg(idx2) = CByte(buffer(readlenstart + idx2))    ' put buffer data into string
+                            ReplyMsg(idx2) = buffer(readlenstart + idx2)    ' put buffer data into string
                         Next idx2
                         totalDuration = CLng((myDateEnds.Ticks - myDateStarts.Ticks) / TimeSpan.TicksPerMillisecond)
                         Form_Debug.RichTextBox_TXRX.SelectionColor = Color.Red
@@ -631,7 +631,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function Pelco_D_GetReplyMsg(ByVal Len As Integer)
         Dim idx, idx_2, idx_3, byteslen, readlenstart As Integer
-        Dim inData(8), inByte As Byte
+        Dim inByte As Byte
         Dim buffer() As Byte
         Dim mynum As Integer = 0
 
@@ -663,7 +663,7 @@ Partial Public Class Form1
                         readlenstart = mynum - idx
                         myDateEnds = Now()
                         For idx_2 = 0 To Len - 1
-                            ReplyMsg(idx_2) = CByte(buffer(readlenstart + idx_2))    ' put buffer data into string
+                            ReplyMsg(idx_2) = buffer(readlenstart + idx_2)    ' put buffer data into string
                         Next idx_2
                         totalDuration = CLng((myDateEnds.Ticks - myDateStarts.Ticks) / TimeSpan.TicksPerMillisecond)
                         Form_Debug.RichTextBox_TXRX.SelectionColor = Color.Red

@@ -205,24 +205,16 @@ Public Class Form_Commander
     Sub SendCmdtoUart(str As String)
         ' All seven bytes are overwritten from the text, so these starting values are never sent.
         Dim dataout() As Byte = {&HFF, 0, &H8C, &H6D, 0, 0, 0}
-        Dim a As Integer
         ' Each pair of characters is one byte. A text of fewer than 14 digits, such as the empty
         ' box of a setting not yet chosen, sends nothing.
         If Len(str) < 14 Then Return
-        a = CInt("&H" & Mid(str, 1, 2))
-        dataout(0) = a
-        a = CInt("&H" & Mid(str, 3, 2))
-        dataout(1) = a
-        a = CInt("&H" & Mid(str, 5, 2))
-        dataout(2) = a
-        a = CInt("&H" & Mid(str, 7, 2))
-        dataout(3) = a
-        a = CInt("&H" & Mid(str, 9, 2))
-        dataout(4) = a
-        a = CInt("&H" & Mid(str, 11, 2))
-        dataout(5) = a
-        a = CInt("&H" & Mid(str, 13, 2))
-        dataout(6) = a
+        dataout(0) = CInt("&H" & Mid(str, 1, 2))
+        dataout(1) = CInt("&H" & Mid(str, 3, 2))
+        dataout(2) = CInt("&H" & Mid(str, 5, 2))
+        dataout(3) = CInt("&H" & Mid(str, 7, 2))
+        dataout(4) = CInt("&H" & Mid(str, 9, 2))
+        dataout(5) = CInt("&H" & Mid(str, 11, 2))
+        dataout(6) = CInt("&H" & Mid(str, 13, 2))
         Form1.PelcoD_SendAndRecv(dataout, 0)
     End Sub
     Private Sub Button_send_ctrl_Click(sender As Object, e As EventArgs)

@@ -512,7 +512,7 @@ Public Class Form_Debug
         ' Never assigned, so 0 is passed as the receive length.
         Dim nop_receive_length As Byte
 
-        nop_cmd(0) = CByte(1)
+        nop_cmd(0) = 1
         nop_cmd(1) = 0
         nop_cmd(2) = 0
         nop_cmd(3) = 0
@@ -537,7 +537,7 @@ Public Class Form_Debug
         SendNOP()
 
         ' Same bytes as list item 2 (cmd1 = 2), sent after a NOP.
-        BrightnessINC_cmd(0) = CByte(1)
+        BrightnessINC_cmd(0) = 1
         BrightnessINC_cmd(1) = 2
         BrightnessINC_cmd(2) = 0
         BrightnessINC_cmd(3) = 0
@@ -563,7 +563,7 @@ Public Class Form_Debug
         SendNOP()
 
         ' Same bytes as list item 1 (cmd1 = 4), sent after a NOP.
-        BrightnessDEC_cmd(0) = CByte(1)
+        BrightnessDEC_cmd(0) = 1
         BrightnessDEC_cmd(1) = 4
         BrightnessDEC_cmd(2) = 0
         BrightnessDEC_cmd(3) = 0
@@ -586,7 +586,7 @@ Public Class Form_Debug
         SendNOP()
 
         ' Same bytes as list item 3 (cmd1 = 1), sent after a NOP.
-        ThreshINC_cmd(0) = CByte(1)
+        ThreshINC_cmd(0) = 1
         ThreshINC_cmd(1) = 1
         ThreshINC_cmd(2) = 0
         ThreshINC_cmd(3) = 0
@@ -608,7 +608,7 @@ Public Class Form_Debug
         'cmd flow = send nop then 
         SendNOP()
 
-        ThreshDEC_cmd(0) = CByte(1)
+        ThreshDEC_cmd(0) = 1
         ThreshDEC_cmd(1) = 0
         ' 128 is 0x80 in cmd2, the same byte list item 4 produces.
         ThreshDEC_cmd(2) = 128
@@ -630,7 +630,7 @@ Public Class Form_Debug
 
         ' Stop sends exactly the same bytes as Button_wide_go_Click (cmd2 = 64 = 0x40). The only
         ' difference is that the NOP follows the command instead of preceding it.
-        wide_cmd(0) = CByte(1)
+        wide_cmd(0) = 1
         wide_cmd(1) = 0
         wide_cmd(2) = 64
         wide_cmd(3) = 0
@@ -656,7 +656,7 @@ Public Class Form_Debug
         'cmd flow = send nop then 
         SendNOP()
 
-        wide_cmd(0) = CByte(1)
+        wide_cmd(0) = 1
         wide_cmd(1) = 0
         wide_cmd(2) = 64
         wide_cmd(3) = 0
@@ -678,7 +678,7 @@ Public Class Form_Debug
         'cmd flow = send nop then 
         SendNOP()
 
-        tele_cmd(0) = CByte(1)
+        tele_cmd(0) = 1
         tele_cmd(1) = 0
         tele_cmd(2) = 32
         tele_cmd(3) = 0
@@ -699,7 +699,7 @@ Public Class Form_Debug
 
         ' Stop sends exactly the same bytes as Button_tele_go_Click (cmd2 = 32 = 0x20). The NOP
         ' follows the command instead of preceding it.
-        tele_cmd(0) = CByte(1)
+        tele_cmd(0) = 1
         tele_cmd(1) = 0
         tele_cmd(2) = 32
         tele_cmd(3) = 0

@@ -1,5 +1,4 @@
 Public Class Form_RTC
-    Private rec_date As DateTime
     Private Sub Form_RTC_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Checking this in Load fires RadioButton_keep_CheckedChanged, so the boxes are filled
         ' from the main window before the dialog shows.

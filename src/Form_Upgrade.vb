@@ -92,7 +92,6 @@ Public Class Form_Upgrade
         TextBox_new_fw_version.Text = S_byte(47097).ToString("X2") + S_byte(47096).ToString("X2") + "/" + S_byte(47101).ToString("X2") + S_byte(47100).ToString("X2")
         fs.Close()
         'following fw bytes SUM as the fw checksum
-        Dim i As Integer
         Dim istart As Integer
 
         Dim ihigh As Integer
@@ -107,7 +106,7 @@ Public Class Form_Upgrade
         ' adds two words per pass, 11774 passes in all. For example, bytes 34 12 FF FF add 0x1234
         ' + 0xFFFF = 0x11233, which is kept as 0x1233.
         Do
-            ihigh = S_byte(istart + 3) : ihigh <<= 8 : ihigh += S_byte(istart + 2) : ihigh = ihigh
+            ihigh = S_byte(istart + 3) : ihigh <<= 8 : ihigh += S_byte(istart + 2)
             isum += ihigh
             isum = isum Mod 65536
 
@@ -231,7 +230,7 @@ Public Class Form_Upgrade
         Form1.CloseSerialPort()
         Form1.OpenSerialPort(cmbCOM.Text, ComboBox_config_baudrate.Text)
         TextBox_log.Text = "Open " + cmbCOM.Text + " " + ComboBox_config_baudrate.Text + vbNewLine
-        Form1.SendCommandAndRecv(NumericUpDown_DeviceID.Value, &H16, 0, 8)
+        Form1.SendCommandAndRecv(NumericUpDown_DeviceID.Value, Command.Get_FwVersion, 0, 8)
         'debug
         TextBox_log.Text += "Read F/W version" & vbNewLine
         ' A zero result takes the path that probes for the upgrade-mode byte. Any other result

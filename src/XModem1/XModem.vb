@@ -110,7 +110,7 @@ Public Class XModem
 
                 ' validate the data
                 ' if it fails, we send a NAK, and wait for the correct packet
-                If xbuff(1) = CByte(Not xbuff(2)) AndAlso xbuff(1) = packetno AndAlso check(useCRC, xbuff, 3, bufsz) Then
+                If xbuff(1) = Not xbuff(2) AndAlso xbuff(1) = packetno AndAlso check(useCRC, xbuff, 3, bufsz) Then
                     ' write the packet to the memory stream and increment the packet number
                     inputStream.Write(xbuff, 3, bufsz)
                     writeByte(ACK)
@@ -126,7 +126,7 @@ Public Class XModem
                     If packetno >= 256 Then
                         packetno = 0
                     End If
-                ElseIf xbuff(1) = CByte(Not xbuff(2)) AndAlso xbuff(1) = (packetno + 255) Mod 256 AndAlso check(useCRC, xbuff, 3, bufsz) Then
+                ElseIf xbuff(1) = Not xbuff(2) AndAlso xbuff(1) = (packetno + 255) Mod 256 AndAlso check(useCRC, xbuff, 3, bufsz) Then
                     ' The previous packet again: the sender missed its ACK, so it is acknowledged
                     ' once more and not kept twice.
                     writeByte(ACK)
@@ -275,7 +275,7 @@ Public Class XModem
 
             ' the next two bytes are the packet number, and the 1's complement of it
             xbuff(1) = packetno
-            xbuff(2) = CByte(Not packetno)
+            xbuff(2) = Not packetno
             c = srcsz - len
 
             Form_Upgrade.TextBox_log.Text &= "Packet No.:" + packetno.ToString + ", Remaining data:" + (c + 1024).ToString + vbCrLf
@@ -328,7 +328,7 @@ Public Class XModem
                         If checksum > 255 Then
                             cks = CByte(cks + (xbuff(i) - 256))
                         Else
-                            cks += CByte(xbuff(i))
+                            cks += xbuff(i)
                         End If
                     Next
                     xbuff(bufsz + 3) = cks
@@ -343,7 +343,7 @@ Public Class XModem
                     ' With CRC on, crc is 1 and 1029 bytes go out: STX, packet number, its
                     ' complement, 1024 data bytes and 2 CRC bytes. With checksum, crc is 0 and
                     ' 1028 bytes go out.
-                    writeBuffer(xbuff, bufsz + 4 + CInt(crc))
+                    writeBuffer(xbuff, bufsz + 4 + crc)
                     Form1.SerialPort1.DiscardInBuffer()
                     System.Threading.Thread.Sleep(50)
 
