@@ -265,7 +265,6 @@ Public Class Form_Commander
             TextBox_IDaddr.Text = 127
         ElseIf addr < 1 Then
             addr = 1
-            MsgBox("device id is out of range (1~127) ")
             TextBox_IDaddr.Text = 1
         End If
         ' Every command carries this value in byte 1, so all of them are rebuilt below.

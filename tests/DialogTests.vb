@@ -176,6 +176,7 @@ Class DialogTests
     Public Shared Sub CommandGeneratorBuildsFramesForTheModelId()
         Window().Button_CmdGenerator.PerformClick()
         Dim c As Form_Commander = Forms.Form_Commander
+        Check(Not Dialogs.Seen.Any(Function(t) t.StartsWith("device id is out of range")), "opening shows no range message")
         c.ComboBox_Model_type.SelectedIndex = 1
         c.ComboBox_Model_light.SelectedIndex = 2
         c.ComboBox_Model_angle.SelectedIndex = 2
