@@ -63,6 +63,9 @@ Class MainWindowReadTests
         OpenToolSettings()
         w.TabControl2.SelectedIndex = 1
         Same("0140/5A3C|1234567890ABC|10088100|200/100|10,60,10,60|2018/01/10|09:30:00", String.Join("|", w.TextBox_Fac_FwVer.Text, w.TextBox_Fac_SN.Text, w.TextBox_Fac_Model.Text, w.TextBox_Fac_MaxCurrent.Text & "/" & w.TextBox_Fac_DefCurrent.Text, String.Join(",", w.TextBox_Fac_Lens1_StartAngle.Text, w.TextBox_Fac_Lens1Angle.Text, w.TextBox_Fac_Lens2_StartAngle.Text, w.TextBox_Fac_Lens2Angle.Text), w.TextBox_Fac_Date.Text, w.TextBox_Fac_Time.Text), "factory code")
+        w.TextBox_Fac_SN.Text = ""
+        SyncOverPelcoD(w.Button_sync_factorycode)
+        Same("1234567890ABC", w.TextBox_Fac_SN.Text, "serial number over Pelco-D")
         w.TextBox_Fac_SN.Text = "FEDCBA9876543" : w.TextBox_Fac_Model.Text = "20088200" : w.TextBox_Fac_DefCurrent.Text = "10"
         w.TextBox_Fac_Lens1Angle.Text = "45" : w.TextBox_Fac_Date.Text = "2024/12/31" : w.TextBox_Fac_Time.Text = "23:58:07"
         w.Button_fac_upload.PerformClick()

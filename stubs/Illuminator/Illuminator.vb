@@ -355,7 +355,7 @@ Module Illuminator
             Case &H4 : PelcoReply(1, 0, 0, 1)
             Case &H6 : PelcoReply(0, 0, 1, 2)
             Case &H8 : PelcoReply(0, CInt(Serial >> 48) And &HF, CInt(Serial >> 40), CInt(Serial >> 32))
-            Case &HA : PelcoReply(CInt(Serial >> 24), CInt(Serial >> 16), CInt(Serial >> 8), CInt(Serial And &HFF))
+            Case &HA : PelcoReply(CInt((Serial >> 24) And &HFF), CInt((Serial >> 16) And &HFF), CInt((Serial >> 8) And &HFF), CInt(Serial And &HFF))
             Case &H10 : PelcoReply(CInt(Model >> 24), CInt(Model >> 16), CInt(Model >> 8), CInt(Model And &HFF))
             Case &H14 : PelcoReply(0, MaxCurrent, 0, DefCurrent)
             Case &H16 : PelcoReply(0, Lens(0), 0, Lens(1))
